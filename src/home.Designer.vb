@@ -1,0 +1,59 @@
+Partial Class home
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents straight_line As System.Windows.Forms.PictureBox
+    Friend WithEvents curved_line As System.Windows.Forms.PictureBox
+    Friend WithEvents eraser As System.Windows.Forms.PictureBox
+    Friend WithEvents green As System.Windows.Forms.PictureBox
+    Friend WithEvents blue As System.Windows.Forms.PictureBox
+    Friend WithEvents red As System.Windows.Forms.PictureBox
+    Friend WithEvents black As System.Windows.Forms.PictureBox
+    Friend WithEvents ruler1 As System.Windows.Forms.PictureBox
+    Friend WithEvents ruler2 As System.Windows.Forms.PictureBox
+    Friend WithEvents ruler3 As System.Windows.Forms.PictureBox
+    Friend WithEvents rectangle As System.Windows.Forms.PictureBox
+    Friend WithEvents circle As System.Windows.Forms.PictureBox
+    Friend WithEvents white As System.Windows.Forms.PictureBox
+    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
+    Friend WithEvents colorBar As System.Windows.Forms.Panel
+    Friend WithEvents colorBarTimer As System.Windows.Forms.Timer
+    Friend WithEvents tan As System.Windows.Forms.PictureBox
+    Friend WithEvents brown As System.Windows.Forms.PictureBox
+    Friend WithEvents purple As System.Windows.Forms.PictureBox
+    Friend WithEvents pink As System.Windows.Forms.PictureBox
+    Friend WithEvents yellow As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents grey As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents filledCircle As System.Windows.Forms.PictureBox
+    Friend WithEvents filledRect As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents loadPicPanel As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+    Friend WithEvents ComboBoxBoards As System.Windows.Forms.ComboBox
+    Friend WithEvents enterName As System.Windows.Forms.Label
+    Friend WithEvents MenuItem4 As System.Windows.Forms.MenuItem
+    Friend WithEvents saveAsTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents undo_btn As System.Windows.Forms.PictureBox
+    Friend WithEvents aqua As System.Windows.Forms.PictureBox
+    Friend WithEvents fuchsia As System.Windows.Forms.PictureBox
+    Friend WithEvents navy As System.Windows.Forms.PictureBox
+    Friend WithEvents olive As System.Windows.Forms.PictureBox
+    Friend WithEvents teal As System.Windows.Forms.PictureBox
+    Friend WithEvents cancelBtn As System.Windows.Forms.Button
+    Friend WithEvents activeColorBarTimer As System.Windows.Forms.Timer
+    Friend WithEvents eraser_mini As System.Windows.Forms.PictureBox
+    Friend WithEvents cancelEraseButton As System.Windows.Forms.Button
+    Friend WithEvents noButton As System.Windows.Forms.Button
+    Friend WithEvents yesButton As System.Windows.Forms.Button
+    Friend WithEvents MenuItem5 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem7 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem8 As System.Windows.Forms.MenuItem
+
+End Class
