@@ -28,7 +28,7 @@ Partial Public Class home
         m_BufferGraphics.Clear(Color.White)
         penColor = New Pen(Color.Black, pentip)
         activeTool = "straight_line"
-        straight_line.Image = New Bitmap(strAppDir & "\straight_line_on.jpg")
+        straight_line.Image = New Bitmap(strAppDir & "/straight_line_on.jpg")
 
         ' These keep each panel's starting position so it can be put back after it slides in or
         ' out.
@@ -54,8 +54,8 @@ Partial Public Class home
 
         ' File.Exists is False for a directory, so this branch runs on every load. CreateDirectory
         ' does not fail when the folder is already there.
-        If Not File.Exists(strAppDir & "\Images") Then
-            Directory.CreateDirectory(strAppDir & "\Images")
+        If Not File.Exists(strAppDir & "/Images") Then
+            Directory.CreateDirectory(strAppDir & "/Images")
         End If
 
         ' This must run before createDefaultName, which inserts a pictures row using the
@@ -363,9 +363,9 @@ Partial Public Class home
     Private Sub SaveSnapshot()
         Dim bmp As Bitmap
         ' Create bitmap the size of the current form
-        Dim bmp_tmp As New Bitmap(Width, Height, Imaging.PixelFormat.Format16bppRgb555)
+        Dim bmp_tmp As New Bitmap(Width, Height, Imaging.PixelFormat.Format24bppRgb)
         Dim g As Graphics = Graphics.FromImage(bmp_tmp)
-        bmp = New Bitmap(Me.Size.Width, Me.Size.Height, System.Drawing.Imaging.PixelFormat.Format16bppRgb555)
+        bmp = New Bitmap(Me.Size.Width, Me.Size.Height, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
         g = Graphics.FromImage(bmp)
 
         'Copy bitmap to saved and dispose resources
@@ -419,7 +419,6 @@ Partial Public Class home
                 DrawForm(Me.CreateGraphics)
                 Me.CreateGraphics.DrawLine(penColor, line1_x1, line1_y1, line1_x2, line1_y2)
                 Me.CreateGraphics.Dispose()
-                penColor.Dispose()
             End If
             If activeTool = "curved_line" Then
 
@@ -429,8 +428,6 @@ Partial Public Class home
                 Me.CreateGraphics.DrawLine(penColor, line1_x1, line1_y1, line1_x2, line1_y2)
                 m_BufferGraphics.DrawLine(penColor, line1_x1, line1_y1, line1_x2, line1_y2)
                 Me.CreateGraphics.Dispose()
-                m_BufferGraphics.Dispose()
-                penColor.Dispose()
 
                 mouseXpos = line1_x2
                 mouseYpos = line1_y2
@@ -462,7 +459,6 @@ Partial Public Class home
                 DrawForm(Me.CreateGraphics)
                 Me.CreateGraphics.DrawRectangle(penColor, line1_x1, line1_y1, e.X - line1_x1, e.Y - line1_y1)
                 Me.CreateGraphics.Dispose()
-                penColor.Dispose()
 
             End If
             If activeTool = "zoomRectangle" Then
@@ -484,7 +480,6 @@ Partial Public Class home
                     End If
 
                     Me.CreateGraphics.Dispose()
-                    penColor.Dispose()
                     oldXpos = line1_x1
                     oldYpos = line1_y1
                 End If
@@ -494,7 +489,6 @@ Partial Public Class home
                 DrawForm(Me.CreateGraphics)
                 Me.CreateGraphics.FillRectangle(br, line1_x1, line1_y1, e.X - line1_x1, e.Y - line1_y1)
                 Me.CreateGraphics.Dispose()
-                br.Dispose()
             End If
 
 
@@ -503,7 +497,6 @@ Partial Public Class home
                 DrawForm(Me.CreateGraphics)
                 Me.CreateGraphics.DrawEllipse(penColor, line1_x1, line1_y1, e.X - line1_x1, e.Y - line1_y1)
                 Me.CreateGraphics.Dispose()
-                penColor.Dispose()
             End If
 
             If activeTool = "filledcircle" Then
@@ -511,7 +504,6 @@ Partial Public Class home
                 DrawForm(Me.CreateGraphics)
                 Me.CreateGraphics.FillEllipse(br, line1_x1, line1_y1, e.X - line1_x1, e.Y - line1_y1)
                 Me.CreateGraphics.Dispose()
-                br.Dispose()
             End If
 
             'end of mouse move function
@@ -528,8 +520,6 @@ Partial Public Class home
             If m_BufferGraphics Is Nothing Then
             Else
                 m_BufferGraphics.DrawLine(penColor, line1_x1, line1_y1, line1_x2, line1_y2)
-                penColor.Dispose()
-                m_BufferGraphics.Dispose()
 
             End If
 
@@ -558,8 +548,6 @@ Partial Public Class home
                 line1_y2 = e.Y
                 m_BufferGraphics.DrawLine(penColor, line1_x1, line1_y1, line1_x2, line1_y2)
                 DrawForm(Me.CreateGraphics)
-                m_BufferGraphics.Dispose()
-                penColor.Dispose()
                 mouseXpos = e.X
                 mouseYpos = e.Y
                 If zoomStatus = 1 Then
@@ -581,8 +569,6 @@ Partial Public Class home
                     If Not m_Drawing Then Exit Sub
                     m_Drawing = False
 
-                    m_BufferGraphics.Dispose()
-                    penColorZoom.Dispose()
                     ' For rectangles and ellipses, mouseXpos and mouseYpos hold the drag size, not
                     ' the end point. writeInfo stores them in x2 and y2, so those columns mean
                     ' size for shape types 2 to 5 but end point for type 1.
@@ -607,8 +593,6 @@ Partial Public Class home
                     m_BufferGraphics.DrawRectangle(penColor, line1_x1, line1_y1, e.X - line1_x1, e.Y - line1_y1)
 
                     DrawForm(Me.CreateGraphics)
-                    m_BufferGraphics.Dispose()
-                    penColor.Dispose()
                     mouseXpos = e.X - line1_x1
                     mouseYpos = e.Y - line1_y1
 
@@ -632,7 +616,7 @@ Partial Public Class home
                 ' called last, after the factors and origin above have been set.
                 If selectingZoomArea = 1 Then
                     selectingZoomArea = 0
-                    zoomGlass.Image = New Bitmap(strAppDir & "\magGlass.jpg")
+                    zoomGlass.Image = New Bitmap(strAppDir & "/magGlass.jpg")
                     zoomHeight = mouseXpos
                     zoomWidth = mouseYpos
 
@@ -649,8 +633,6 @@ Partial Public Class home
                 m_BufferGraphics.FillRectangle(br, line1_x1, line1_y1, e.X - line1_x1, e.Y - line1_y1)
 
                 DrawForm(Me.CreateGraphics)
-                m_BufferGraphics.Dispose()
-                br.Dispose()
                 mouseXpos = e.X - line1_x1
                 mouseYpos = e.Y - line1_y1
                 If zoomStatus = 1 Then
@@ -671,8 +653,6 @@ Partial Public Class home
                 m_Drawing = False
                 m_BufferGraphics.DrawEllipse(penColor, line1_x1, line1_y1, e.X - line1_x1, e.Y - line1_y1)
                 DrawForm(Me.CreateGraphics)
-                m_BufferGraphics.Dispose()
-                penColor.Dispose()
                 mouseXpos = e.X - line1_x1
                 mouseYpos = e.Y - line1_y1
                 If zoomStatus = 1 Then
@@ -693,8 +673,6 @@ Partial Public Class home
 
                 m_BufferGraphics.FillEllipse(br, line1_x1, line1_y1, e.X - line1_x1, e.Y - line1_y1)
                 DrawForm(Me.CreateGraphics)
-                m_BufferGraphics.Dispose()
-                br.Dispose()
                 mouseXpos = e.X - line1_x1
                 mouseYpos = e.Y - line1_y1
                 If zoomStatus = 1 Then

@@ -61,7 +61,7 @@ Partial Public Class home
         activeTool = "straight_line"
         ' The Bitmap is loaded from disk on every click, so a missing image file raises an
         ' exception here.
-        straight_line.Image = New Bitmap(strAppDir & "\straight_line_on.jpg")
+        straight_line.Image = New Bitmap(strAppDir & "/straight_line_on.jpg")
 
 
     End Sub
@@ -71,7 +71,7 @@ Partial Public Class home
         mouseOn = 1
         deselectAllTools()
         activeTool = "curved_line"
-        curved_line.Image = New Bitmap(strAppDir & "\curved_line_on.jpg")
+        curved_line.Image = New Bitmap(strAppDir & "/curved_line_on.jpg")
 
     End Sub
 
@@ -80,7 +80,7 @@ Partial Public Class home
         mouseOn = 1
         deselectAllTools()
         activeTool = "rectangle"
-        rectangle.Image = New Bitmap(strAppDir & "\rectangle_on.jpg")
+        rectangle.Image = New Bitmap(strAppDir & "/rectangle_on.jpg")
     End Sub
 
     Private Sub PictureBox2_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filledRect.Click
@@ -92,61 +92,61 @@ Partial Public Class home
         ' to use this exact spelling, and the same holds for "filledcircle".
         activeTool = "filledrectangle"
 
-        filledRect.Image = New Bitmap(strAppDir & "\rectangle_filled_on.jpg")
+        filledRect.Image = New Bitmap(strAppDir & "/rectangle_filled_on.jpg")
 
     End Sub
 
     Public Sub deselectAllTools()
         'deselect all tool images
 
-        curved_line.Image = New Bitmap(strAppDir & "\curved_line.jpg")
-        straight_line.Image = New Bitmap(strAppDir & "\straight_line.jpg")
-        eraser.Image = New Bitmap(strAppDir & "\eraser.jpg")
-        rectangle.Image = New Bitmap(strAppDir & "\rectangle.jpg")
-        circle.Image = New Bitmap(strAppDir & "\circle.jpg")
-        filledRect.Image = New Bitmap(strAppDir & "\rectangle_filled.jpg")
-        filledCircle.Image = New Bitmap(strAppDir & "\circle_filled.jpg")
+        curved_line.Image = New Bitmap(strAppDir & "/curved_line.jpg")
+        straight_line.Image = New Bitmap(strAppDir & "/straight_line.jpg")
+        eraser.Image = New Bitmap(strAppDir & "/eraser.jpg")
+        rectangle.Image = New Bitmap(strAppDir & "/rectangle.jpg")
+        circle.Image = New Bitmap(strAppDir & "/circle.jpg")
+        filledRect.Image = New Bitmap(strAppDir & "/rectangle_filled.jpg")
+        filledCircle.Image = New Bitmap(strAppDir & "/circle_filled.jpg")
 
     End Sub
 
     Public Sub deselectAllColors()
         'deselect all colors
 
-        black.Image = New Bitmap(strAppDir & "\toolcolor_black.jpg")
-        blue.Image = New Bitmap(strAppDir & "\toolcolor_blue.jpg")
-        red.Image = New Bitmap(strAppDir & "\toolcolor_red.jpg")
-        green.Image = New Bitmap(strAppDir & "\toolcolor_green.jpg")
-        white.Image = New Bitmap(strAppDir & "\toolcolor_white.jpg")
+        black.Image = New Bitmap(strAppDir & "/toolcolor_black.jpg")
+        blue.Image = New Bitmap(strAppDir & "/toolcolor_blue.jpg")
+        red.Image = New Bitmap(strAppDir & "/toolcolor_red.jpg")
+        green.Image = New Bitmap(strAppDir & "/toolcolor_green.jpg")
+        white.Image = New Bitmap(strAppDir & "/toolcolor_white.jpg")
 
         ' The tan button shows the orange images and sets colour code 6.
-        tan.Image = New Bitmap(strAppDir & "\toolcolor_orange.jpg")
-        brown.Image = New Bitmap(strAppDir & "\toolcolor_brown.jpg")
-        purple.Image = New Bitmap(strAppDir & "\toolcolor_purple.jpg")
-        pink.Image = New Bitmap(strAppDir & "\toolcolor_pink.jpg")
-        yellow.Image = New Bitmap(strAppDir & "\toolcolor_yellow.jpg")
-        grey.Image = New Bitmap(strAppDir & "\toolcolor_grey.jpg")
+        tan.Image = New Bitmap(strAppDir & "/toolcolor_orange.jpg")
+        brown.Image = New Bitmap(strAppDir & "/toolcolor_brown.jpg")
+        purple.Image = New Bitmap(strAppDir & "/toolcolor_purple.jpg")
+        pink.Image = New Bitmap(strAppDir & "/toolcolor_pink.jpg")
+        yellow.Image = New Bitmap(strAppDir & "/toolcolor_yellow.jpg")
+        grey.Image = New Bitmap(strAppDir & "/toolcolor_grey.jpg")
 
-        aqua.Image = New Bitmap(strAppDir & "\toolcolor_aqua.jpg")
-        fuchsia.Image = New Bitmap(strAppDir & "\toolcolor_fuchsia.jpg")
-        navy.Image = New Bitmap(strAppDir & "\toolcolor_navy.jpg")
-        olive.Image = New Bitmap(strAppDir & "\toolcolor_olive.jpg")
-        teal.Image = New Bitmap(strAppDir & "\toolcolor_teal.jpg")
+        aqua.Image = New Bitmap(strAppDir & "/toolcolor_aqua.jpg")
+        fuchsia.Image = New Bitmap(strAppDir & "/toolcolor_fuchsia.jpg")
+        navy.Image = New Bitmap(strAppDir & "/toolcolor_navy.jpg")
+        olive.Image = New Bitmap(strAppDir & "/toolcolor_olive.jpg")
+        teal.Image = New Bitmap(strAppDir & "/toolcolor_teal.jpg")
 
     End Sub
 
     Public Sub deselectAllRulers()
         'deslect all rulers
-        ruler1.Image = New Bitmap(strAppDir & "\ruler_thickness1.jpg")
-        ruler2.Image = New Bitmap(strAppDir & "\ruler_thickness2.jpg")
-        ruler3.Image = New Bitmap(strAppDir & "\ruler_thickness3.jpg")
+        ruler1.Image = New Bitmap(strAppDir & "/ruler_thickness1.jpg")
+        ruler2.Image = New Bitmap(strAppDir & "/ruler_thickness2.jpg")
+        ruler3.Image = New Bitmap(strAppDir & "/ruler_thickness3.jpg")
         ' These buttons share one highlight group with the rulers, so choosing a ruler also turns
         ' off the eraser, undo and zoom highlights. The eraser image is also reset by
         ' deselectAllTools.
-        eraser.Image = New Bitmap(strAppDir & "\eraser.jpg")
-        eraser_mini.Image = New Bitmap(strAppDir & "\eraser_mini.jpg")
-        undo_btn.Image = New Bitmap(strAppDir & "\undo_mini.jpg")
-        undoMany.Image = New Bitmap(strAppDir & "\undo.jpg")
-        zoomGlass.Image = New Bitmap(strAppDir & "\magGlass.jpg")
+        eraser.Image = New Bitmap(strAppDir & "/eraser.jpg")
+        eraser_mini.Image = New Bitmap(strAppDir & "/eraser_mini.jpg")
+        undo_btn.Image = New Bitmap(strAppDir & "/undo_mini.jpg")
+        undoMany.Image = New Bitmap(strAppDir & "/undo.jpg")
+        zoomGlass.Image = New Bitmap(strAppDir & "/magGlass.jpg")
 
     End Sub
 
@@ -154,7 +154,7 @@ Partial Public Class home
         ' All ruler-group highlights are reset before the eraser's "on" image is set.
         deselectAllRulers()
 
-        eraser.Image = New Bitmap(strAppDir & "\eraser_on.jpg")
+        eraser.Image = New Bitmap(strAppDir & "/eraser_on.jpg")
 
         ' The step is set before the timer starts, so the panel's first tick moves it by -2.
         panel_ymov = -2
@@ -170,7 +170,7 @@ Partial Public Class home
 
         deselectAllColors()
 
-        red.Image = New Bitmap(strAppDir & "\toolcolor_red_on.jpg")
+        red.Image = New Bitmap(strAppDir & "/toolcolor_red_on.jpg")
 
         ' The pen keeps the current pentip width, so changing colour does not reset the thickness.
         penColor = New Pen(Color.Red, pentip)
@@ -186,7 +186,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
         'choose black as color
         deselectAllColors()
-        black.Image = New Bitmap(strAppDir & "\toolcolor_black_on.jpg")
+        black.Image = New Bitmap(strAppDir & "/toolcolor_black_on.jpg")
 
         penColor = New Pen(Color.Black, pentip)
         br = New SolidBrush(Color.Black)
@@ -199,7 +199,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
         'choose blue as color
         deselectAllColors()
-        blue.Image = New Bitmap(strAppDir & "\toolcolor_blue_on.jpg")
+        blue.Image = New Bitmap(strAppDir & "/toolcolor_blue_on.jpg")
 
         penColor = New Pen(Color.Blue, pentip)
         br = New SolidBrush(Color.Blue)
@@ -212,7 +212,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
         'choose green as color
         deselectAllColors()
-        green.Image = New Bitmap(strAppDir & "\toolcolor_green_on.jpg")
+        green.Image = New Bitmap(strAppDir & "/toolcolor_green_on.jpg")
 
         ' Code 3 uses LightGreen for both pen and brush, matching the ruler handlers.
         penColor = New Pen(Color.LightGreen, pentip)
@@ -224,7 +224,7 @@ Partial Public Class home
 
     Private Sub ruler1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ruler1.Click
         deselectAllRulers()
-        ruler1.Image = New Bitmap(strAppDir & "\ruler_thickness1_on.jpg")
+        ruler1.Image = New Bitmap(strAppDir & "/ruler_thickness1_on.jpg")
         ' pentip is set before the pen is rebuilt below, so the new pen gets this width.
         pentip = 1
         mouseOn = 1
@@ -280,7 +280,7 @@ Partial Public Class home
 
     Private Sub ruler2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ruler2.Click
         deselectAllRulers()
-        ruler2.Image = New Bitmap(strAppDir & "\ruler_thickness2_on.jpg")
+        ruler2.Image = New Bitmap(strAppDir & "/ruler_thickness2_on.jpg")
         ' Same steps as ruler1, with width 4.
         pentip = 4
         mouseOn = 1
@@ -329,7 +329,7 @@ Partial Public Class home
 
     Private Sub ruler3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ruler3.Click
         deselectAllRulers()
-        ruler3.Image = New Bitmap(strAppDir & "\ruler_thickness3_on.jpg")
+        ruler3.Image = New Bitmap(strAppDir & "/ruler_thickness3_on.jpg")
         ' Same steps as ruler1, with width 10.
         pentip = 10
         mouseOn = 1
@@ -380,7 +380,7 @@ Partial Public Class home
         mouseOn = 1
         deselectAllTools()
         activeTool = "circle"
-        circle.Image = New Bitmap(strAppDir & "\circle_on.jpg")
+        circle.Image = New Bitmap(strAppDir & "/circle_on.jpg")
 
     End Sub
 
@@ -388,7 +388,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
         'choose white as color
         deselectAllColors()
-        white.Image = New Bitmap(strAppDir & "\toolcolor_white_on.jpg")
+        white.Image = New Bitmap(strAppDir & "/toolcolor_white_on.jpg")
 
         penColor = New Pen(Color.White, pentip)
         br = New SolidBrush(Color.White)
@@ -449,13 +449,13 @@ Partial Public Class home
         ' only; the queries used the untrimmed name.
         newstring = newPicName.TrimEnd
         'delete the file
-        If File.Exists(strAppDir + "\Images\" & newstring & ".gif") Then
-            File.Delete(strAppDir + "\Images\" & newstring & ".gif")
+        If File.Exists(strAppDir + "/Images/" & newstring & ".gif") Then
+            File.Delete(strAppDir + "/Images/" & newstring & ".gif")
         Else
             ' When there is no image file, the straight line tool is selected without calling
             ' deselectAllTools first.
             activeTool = "straight_line"
-            straight_line.Image = New Bitmap(strAppDir & "\straight_line_on.jpg")
+            straight_line.Image = New Bitmap(strAppDir & "/straight_line_on.jpg")
         End If
 
 
@@ -786,7 +786,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
         'choose orange as color
         deselectAllColors()
-        tan.Image = New Bitmap(strAppDir & "\toolcolor_orange_on.jpg")
+        tan.Image = New Bitmap(strAppDir & "/toolcolor_orange_on.jpg")
 
         penColor = New Pen(Color.Orange, pentip)
         br = New SolidBrush(Color.Orange)
@@ -799,7 +799,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
         'choose brown as color
         deselectAllColors()
-        brown.Image = New Bitmap(strAppDir & "\toolcolor_brown_on.jpg")
+        brown.Image = New Bitmap(strAppDir & "/toolcolor_brown_on.jpg")
 
         penColor = New Pen(Color.Brown, pentip)
         br = New SolidBrush(Color.Brown)
@@ -812,7 +812,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
         'choose purple as color
         deselectAllColors()
-        purple.Image = New Bitmap(strAppDir & "\toolcolor_purple_on.jpg")
+        purple.Image = New Bitmap(strAppDir & "/toolcolor_purple_on.jpg")
 
         penColor = New Pen(Color.Purple, pentip)
         br = New SolidBrush(Color.Purple)
@@ -825,7 +825,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
         'choose pink as color
         deselectAllColors()
-        pink.Image = New Bitmap(strAppDir & "\toolcolor_pink_on.jpg")
+        pink.Image = New Bitmap(strAppDir & "/toolcolor_pink_on.jpg")
 
         penColor = New Pen(Color.Pink, pentip)
         br = New SolidBrush(Color.Pink)
@@ -838,7 +838,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
         'choose yellow as color
         deselectAllColors()
-        yellow.Image = New Bitmap(strAppDir & "\toolcolor_yellow_on.jpg")
+        yellow.Image = New Bitmap(strAppDir & "/toolcolor_yellow_on.jpg")
 
         penColor = New Pen(Color.Yellow, pentip)
         br = New SolidBrush(Color.Yellow)
@@ -851,7 +851,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
         'choose grey as color
         deselectAllColors()
-        grey.Image = New Bitmap(strAppDir & "\toolcolor_grey_on.jpg")
+        grey.Image = New Bitmap(strAppDir & "/toolcolor_grey_on.jpg")
 
         penColor = New Pen(Color.Gray, pentip)
         br = New SolidBrush(Color.Gray)
@@ -891,7 +891,7 @@ Partial Public Class home
         deselectAllTools()
         activeTool = "filledcircle"
 
-        filledCircle.Image = New Bitmap(strAppDir & "\circle_filled_on.jpg")
+        filledCircle.Image = New Bitmap(strAppDir & "/circle_filled_on.jpg")
 
     End Sub
 

@@ -354,22 +354,22 @@ Partial Public Class home
         deselectAllTools()
         If activeToolNumber = 1 Then
             activeTool = "straight_line"
-            straight_line.Image = New Bitmap(strAppDir + "\straight_line_on.jpg")
+            straight_line.Image = New Bitmap(strAppDir + "/straight_line_on.jpg")
         ElseIf activeToolNumber = 2 Then
             activeTool = "rectangle"
-            rectangle.Image = New Bitmap(strAppDir + "\rectangle_on.jpg")
+            rectangle.Image = New Bitmap(strAppDir + "/rectangle_on.jpg")
         ElseIf activeToolNumber = 3 Then
             activeTool = "filledrectangle"
-            filledRect.Image = New Bitmap(strAppDir + "\rectangle_filled_on.jpg")
+            filledRect.Image = New Bitmap(strAppDir + "/rectangle_filled_on.jpg")
         ElseIf activeToolNumber = 4 Then
             activeTool = "circle"
-            circle.Image = New Bitmap(strAppDir + "\circle_on.jpg")
+            circle.Image = New Bitmap(strAppDir + "/circle_on.jpg")
         ElseIf activeToolNumber = 5 Then
             activeTool = "filledcircle"
-            filledCircle.Image = New Bitmap(strAppDir + "\circle_filled_on.jpg")
+            filledCircle.Image = New Bitmap(strAppDir + "/circle_filled_on.jpg")
         ElseIf activeToolNumber = 6 Then
             activeTool = "curved_line"
-            curved_line.Image = New Bitmap(strAppDir + "\curved_line_on.jpg")
+            curved_line.Image = New Bitmap(strAppDir + "/curved_line_on.jpg")
         End If
     End Sub
 
@@ -441,7 +441,7 @@ Partial Public Class home
         deselectAllColors()
 
         If currentColor = 1 Then
-            black.Image = New Bitmap(strAppDir + "\toolcolor_black_on.jpg")
+            black.Image = New Bitmap(strAppDir + "/toolcolor_black_on.jpg")
             If colorBar_ypos > startColorBarYpos * 0.9 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -453,7 +453,7 @@ Partial Public Class home
 
         ElseIf currentColor = 2 Then
 
-            blue.Image = New Bitmap(strAppDir + "\toolcolor_blue_on.jpg")
+            blue.Image = New Bitmap(strAppDir + "/toolcolor_blue_on.jpg")
 
             If colorBar_ypos > startColorBarYpos * 0.9 Then
                 activeColorBarTimer.Enabled = True
@@ -465,7 +465,7 @@ Partial Public Class home
             End If
 
         ElseIf currentColor = 3 Then
-            green.Image = New Bitmap(strAppDir + "\toolcolor_green_on.jpg")
+            green.Image = New Bitmap(strAppDir + "/toolcolor_green_on.jpg")
             If colorBar_ypos > startColorBarYpos * 0.8 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -476,7 +476,7 @@ Partial Public Class home
             End If
 
         ElseIf currentColor = 4 Then
-            red.Image = New Bitmap(strAppDir + "\toolcolor_red_on.jpg")
+            red.Image = New Bitmap(strAppDir + "/toolcolor_red_on.jpg")
             If colorBar_ypos > startColorBarYpos * 0.17 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -487,7 +487,7 @@ Partial Public Class home
             End If
 
         ElseIf currentColor = 5 Then
-            white.Image = New Bitmap(strAppDir + "\toolcolor_white_on.jpg")
+            white.Image = New Bitmap(strAppDir + "/toolcolor_white_on.jpg")
             If colorBar_ypos > startColorBarYpos * 0.9 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -499,7 +499,7 @@ Partial Public Class home
 
         ElseIf currentColor = 6 Then
             ' Colour 6 draws Orange in getColor but highlights the tan button.
-            tan.Image = New Bitmap(strAppDir + "\toolcolor_tan_on.jpg")
+            tan.Image = New Bitmap(strAppDir + "/toolcolor_tan_on.jpg")
             If colorBar_ypos > startColorBarYpos * 0.34 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -511,7 +511,7 @@ Partial Public Class home
 
         ElseIf currentColor = 7 Then
 
-            brown.Image = New Bitmap(strAppDir + "\toolcolor_brown_on.jpg")
+            brown.Image = New Bitmap(strAppDir + "/toolcolor_brown_on.jpg")
             If colorBar_ypos > startColorBarYpos * -1.03 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -522,7 +522,7 @@ Partial Public Class home
             End If
         ElseIf currentColor = 8 Then
 
-            purple.Image = New Bitmap(strAppDir + "\toolcolor_purple_on.jpg")
+            purple.Image = New Bitmap(strAppDir + "/toolcolor_purple_on.jpg")
             If colorBar_ypos > startColorBarYpos * -1.6 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -534,7 +534,7 @@ Partial Public Class home
 
         ElseIf currentColor = 9 Then
 
-            pink.Image = New Bitmap(strAppDir + "\toolcolor_pink_on.jpg")
+            pink.Image = New Bitmap(strAppDir + "/toolcolor_pink_on.jpg")
             If colorBar_ypos > startColorBarYpos * -1.72 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -545,7 +545,7 @@ Partial Public Class home
             End If
         ElseIf currentColor = 10 Then
 
-            yellow.Image = New Bitmap(strAppDir + "\toolcolor_yellow_on.jpg")
+            yellow.Image = New Bitmap(strAppDir + "/toolcolor_yellow_on.jpg")
             If colorBar_ypos > startColorBarYpos * -2.8 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -556,7 +556,7 @@ Partial Public Class home
             End If
 
         ElseIf currentColor = 11 Then
-            grey.Image = New Bitmap(strAppDir + "\toolcolor_grey_on.jpg")
+            grey.Image = New Bitmap(strAppDir + "/toolcolor_grey_on.jpg")
             If colorBar_ypos > startColorBarYpos * -3.3 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -568,7 +568,7 @@ Partial Public Class home
 
         ElseIf currentColor = 12 Then
 
-            aqua.Image = New Bitmap(strAppDir + "\toolcolor_aqua_on.jpg")
+            aqua.Image = New Bitmap(strAppDir + "/toolcolor_aqua_on.jpg")
             If colorBar_ypos > startColorBarYpos * -3.6 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -580,7 +580,7 @@ Partial Public Class home
 
         ElseIf currentColor = 13 Then
 
-            fuchsia.Image = New Bitmap(strAppDir + "\toolcolor_fuchsia_on.jpg")
+            fuchsia.Image = New Bitmap(strAppDir + "/toolcolor_fuchsia_on.jpg")
             If colorBar_ypos > startColorBarYpos * -4.1 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -591,7 +591,7 @@ Partial Public Class home
             End If
 
         ElseIf currentColor = 14 Then
-            navy.Image = New Bitmap(strAppDir + "\toolcolor_navy_on.jpg")
+            navy.Image = New Bitmap(strAppDir + "/toolcolor_navy_on.jpg")
             If colorBar_ypos > startColorBarYpos * -4.3 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -601,7 +601,7 @@ Partial Public Class home
 
             End If
         ElseIf currentColor = 15 Then
-            olive.Image = New Bitmap(strAppDir + "\toolcolor_olive_on.jpg")
+            olive.Image = New Bitmap(strAppDir + "/toolcolor_olive_on.jpg")
             ' Olive uses the same factor as navy, -4.3, so both send the bar to the same point.
             If colorBar_ypos > startColorBarYpos * -4.3 Then
                 activeColorBarTimer.Enabled = True
@@ -612,7 +612,7 @@ Partial Public Class home
 
             End If
         ElseIf currentColor = 16 Then
-            teal.Image = New Bitmap(strAppDir + "\toolcolor_teal_on.jpg")
+            teal.Image = New Bitmap(strAppDir + "/toolcolor_teal_on.jpg")
             If colorBar_ypos > startColorBarYpos * -4.35 Then
                 activeColorBarTimer.Enabled = True
                 ymov = -2
@@ -631,13 +631,13 @@ Partial Public Class home
     Public Sub getLastRuler()
         deselectAllRulers()
         If pentip = 1 Then
-            ruler1.Image = New Bitmap(strAppDir + "\ruler_thickness1_on.jpg")
+            ruler1.Image = New Bitmap(strAppDir + "/ruler_thickness1_on.jpg")
         ElseIf pentip = 4 Then
-            ruler2.Image = New Bitmap(strAppDir + "\ruler_thickness2_on.jpg")
+            ruler2.Image = New Bitmap(strAppDir + "/ruler_thickness2_on.jpg")
         ElseIf pentip = 10 Then
-            ruler3.Image = New Bitmap(strAppDir + "\ruler_thickness3_on.jpg")
+            ruler3.Image = New Bitmap(strAppDir + "/ruler_thickness3_on.jpg")
         ElseIf pentip = 6 Then
-            eraser_mini.Image = New Bitmap(strAppDir + "\eraser_mini_on.jpg")
+            eraser_mini.Image = New Bitmap(strAppDir + "/eraser_mini_on.jpg")
         End If
 
     End Sub
@@ -715,7 +715,7 @@ Partial Public Class home
             ' Trailing spaces are dropped before building the gif path. File.Delete does nothing
             ' when the file is missing.
             strPicname = newPicName.TrimEnd()
-            File.Delete(strAppDir + "\Images\" + strPicname + ".gif")
+            File.Delete(strAppDir + "/Images/" + strPicname + ".gif")
             ' newPicName changes to the new name before saveBitmap and LoadFileList are called.
             newPicName = saveAsTextBox.Text
             saveBitmap()

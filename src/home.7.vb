@@ -10,7 +10,7 @@ Partial Public Class home
         deselectAllRulers()
         ' Rulers are deselected first. The last tool, ruler and colour are restored after the
         ' undo so drawing continues with the same settings.
-        undo_btn.Image = New System.Drawing.Bitmap(strAppDir & "\undo_mini_on.jpg")
+        undo_btn.Image = New System.Drawing.Bitmap(strAppDir & "/undo_mini_on.jpg")
         undo()
         getLastTool()
         getLastRuler()
@@ -23,7 +23,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
 
         deselectAllColors()
-        aqua.Image = New Bitmap(strAppDir & "\toolcolor_aqua_on.jpg")
+        aqua.Image = New Bitmap(strAppDir & "/toolcolor_aqua_on.jpg")
         ' Pen and brush are both replaced so that lines and filled shapes take the new colour,
         ' and the pen width is whatever pentip holds now. currentColor 12 picks the colour bar
         ' target in activeColorBarTimer_Tick. eraserUsedLast 0 records that a colour, not the
@@ -39,7 +39,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
 
         deselectAllColors()
-        fuchsia.Image = New Bitmap(strAppDir & "\toolcolor_fuchsia_on.jpg")
+        fuchsia.Image = New Bitmap(strAppDir & "/toolcolor_fuchsia_on.jpg")
         penColor = New Pen(Drawing.Color.Fuchsia, pentip)
         br = New SolidBrush(Color.Fuchsia)
         currentColor = 13
@@ -51,7 +51,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
 
         deselectAllColors()
-        navy.Image = New Bitmap(strAppDir & "\toolcolor_navy_on.jpg")
+        navy.Image = New Bitmap(strAppDir & "/toolcolor_navy_on.jpg")
         penColor = New Pen(Drawing.Color.Navy, pentip)
         br = New SolidBrush(Color.Navy)
         currentColor = 14
@@ -63,7 +63,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
 
         deselectAllColors()
-        olive.Image = New Bitmap(strAppDir & "\toolcolor_olive_on.jpg")
+        olive.Image = New Bitmap(strAppDir & "/toolcolor_olive_on.jpg")
         penColor = New Pen(Drawing.Color.Olive, pentip)
         br = New SolidBrush(Color.Olive)
         currentColor = 15
@@ -75,7 +75,7 @@ Partial Public Class home
         colorBarTimer.Enabled = False
 
         deselectAllColors()
-        teal.Image = New Bitmap(strAppDir & "\toolcolor_teal_on.jpg")
+        teal.Image = New Bitmap(strAppDir & "/toolcolor_teal_on.jpg")
         penColor = New Pen(Drawing.Color.Teal, pentip)
         br = New SolidBrush(Color.Teal)
         currentColor = 16
@@ -231,7 +231,7 @@ Partial Public Class home
     Private Sub PictureBox3_Click_5(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles eraser_mini.Click
         deselectAllRulers()
         deselectAllTools()
-        eraser_mini.Image = New Bitmap(strAppDir & "\eraser_mini_on.jpg")
+        eraser_mini.Image = New Bitmap(strAppDir & "/eraser_mini_on.jpg")
         pentip = 10
         ' pentip is set before the pen is made, so the eraser pen is 10 wide. The colour
         ' buttons also build their pens from pentip, so a colour picked after the eraser draws
@@ -495,7 +495,7 @@ Partial Public Class home
 
     Private Sub undoMany_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles undoMany.Click
         deselectAllRulers()
-        undoMany.Image = New Bitmap(strAppDir & "\undo_on.jpg")
+        undoMany.Image = New Bitmap(strAppDir & "/undo_on.jpg")
 
         panel_ymov = -2
         undoPanel.BringToFront()
@@ -600,11 +600,11 @@ Partial Public Class home
         Else
 
             If gif_RadioButton.Checked = True Then
-                m_BufferBitmap.Save(strAppDir & "\Images\" & SaveName & ".gif", ImageFormat.Gif)
+                m_BufferBitmap.Save(strAppDir & "/Images/" & SaveName & ".gif", ImageFormat.Gif)
             ElseIf jpeg_RadioButton.Checked = True Then
-                m_BufferBitmap.Save(strAppDir & "\Images\" & SaveName & ".jpeg", ImageFormat.Jpeg)
+                m_BufferBitmap.Save(strAppDir & "/Images/" & SaveName & ".jpeg", ImageFormat.Jpeg)
             ElseIf bmp_RadioButton.Checked = True Then
-                m_BufferBitmap.Save(strAppDir & "\Images\" & SaveName & ".bmp", ImageFormat.Bmp)
+                m_BufferBitmap.Save(strAppDir & "/Images/" & SaveName & ".bmp", ImageFormat.Bmp)
             End If
         End If
 
@@ -665,7 +665,7 @@ Partial Public Class home
 
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
         deselectAllRulers()
-        zoomGlass.Image = New Bitmap(strAppDir & "\magGlass_on.jpg")
+        zoomGlass.Image = New Bitmap(strAppDir & "/magGlass_on.jpg")
         zoomFactor = 1
         selectArea()
 
@@ -673,9 +673,8 @@ Partial Public Class home
 
     Protected Overloads Overrides Sub OnPaint(ByVal e As PaintEventArgs)
 
-        DrawForm(e.Graphics)
-        ' m_BufferBitmap must exist before the first paint, and it is drawn over whatever
-        ' DrawForm painted.
+        ' m_BufferBitmap must exist before the first paint. e.Graphics belongs to the caller, so
+        ' it is drawn on here and not handed to DrawForm, which disposes what it is given.
         e.Graphics.DrawImage(m_BufferBitmap, 0, 0)
         MyBase.OnPaint(e)
     End Sub
@@ -683,7 +682,7 @@ Partial Public Class home
     Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles normalViewMenuItem.Click
         ' The buffer is saved before the reload below redraws it. postZoom.bmp is the zoomed
         ' view that loadBmp reads back.
-        m_BufferBitmap.Save(strAppDir & "\Images\postZoom.bmp", ImageFormat.Bmp)
+        m_BufferBitmap.Save(strAppDir & "/Images/postZoom.bmp", ImageFormat.Bmp)
         If importFileName Is Nothing Then
 
             loadPic2()
@@ -728,7 +727,7 @@ Partial Public Class home
                 ' The zoom area is picked with the rectangle tool under the name
                 ' "zoomRectangle", so the rectangle button is shown as on.
                 activeTool = "zoomRectangle"
-                rectangle.Image = New Bitmap(strAppDir & "\rectangle_on.jpg")
+                rectangle.Image = New Bitmap(strAppDir & "/rectangle_on.jpg")
                 zoomPromptStatus = 1
             End If
         Else
@@ -737,7 +736,7 @@ Partial Public Class home
             deselectAllTools()
 
             activeTool = "zoomRectangle"
-            rectangle.Image = New Bitmap(strAppDir & "\rectangle_on.jpg")
+            rectangle.Image = New Bitmap(strAppDir & "/rectangle_on.jpg")
         End If
 
     End Sub
@@ -745,7 +744,7 @@ Partial Public Class home
 
     Private Sub PictureBox17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zoomGlass.Click
         deselectAllRulers()
-        zoomGlass.Image = New Bitmap(strAppDir & "\magGlass_on.jpg")
+        zoomGlass.Image = New Bitmap(strAppDir & "/magGlass_on.jpg")
         zoomFactor = 1
         selectArea()
 
@@ -821,16 +820,16 @@ Partial Public Class home
         ' A Bitmap opened from a file keeps that file locked until it is disposed. Copying it
         ' into myBitmap and disposing the original inside Using releases preZoom.bmp, so the
         ' delete below can succeed.
-        Using preZoomFile As New Bitmap(strAppDir & "\Images\preZoom.bmp")
+        Using preZoomFile As New Bitmap(strAppDir & "/Images/preZoom.bmp")
             myBitmap = New Bitmap(preZoomFile)
         End Using
         ' postZoom.bmp stays open and locked until myBitmap2.Dispose at the end of this
         ' method.
-        Dim myBitmap2 As New Bitmap(strAppDir & "\Images\postZoom.bmp")
-        If File.Exists(strAppDir & "\Images\preZoom.bmp") Then
-            File.Delete(strAppDir & "\Images\preZoom.bmp")
+        Dim myBitmap2 As New Bitmap(strAppDir & "/Images/postZoom.bmp")
+        If File.Exists(strAppDir & "/Images/preZoom.bmp") Then
+            File.Delete(strAppDir & "/Images/preZoom.bmp")
         End If
-        If File.Exists(strAppDir & "\Images\postZoom.bmp") Then
+        If File.Exists(strAppDir & "/Images/postZoom.bmp") Then
         End If
 
 

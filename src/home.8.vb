@@ -156,14 +156,14 @@ Partial Public Class home
     Private Sub MenuItem28_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem28.Click
         deselectAllRulers()
 
-        undo_btn.Image = New Bitmap(strAppDir + "\undo_mini_on.jpg")
+        undo_btn.Image = New Bitmap(strAppDir + "/undo_mini_on.jpg")
         undo()
     End Sub
 
     Private Sub MenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem29.Click
         deselectAllRulers()
 
-        undoMany.Image = New Bitmap(strAppDir + "\undo_on.jpg")
+        undoMany.Image = New Bitmap(strAppDir + "/undo_on.jpg")
         ' A negative step slides the undo panel up into view. BringToFront keeps it above the
         ' canvas while it moves.
         panel_ymov = -2

@@ -80,14 +80,14 @@ Public Class imageViewer
 
         ' An entry whose name has no dot is listed as a folder. A file with no extension is
         ' therefore listed too, and a folder whose name contains a dot is left out.
-        Dim ooinfo As New DirectoryInfo("My Documents")
+        Dim ooinfo As New DirectoryInfo("\My Documents")
         For Each oitem As FileSystemInfo In ooinfo.GetFileSystemInfos
-            folderName = oitem.ToString
+            folderName = oitem.Name
             ' Reads folderName and sets the shared posOfDot as a side effect. The next line
             ' depends on that value.
             checkFolderForFiles()
             If -1 = posOfDot Then
-                ComboBoxFolders.Items.Add(oitem.ToString)
+                ComboBoxFolders.Items.Add(oitem.Name)
             End If
         Next
     End Sub
@@ -144,7 +144,7 @@ Public Class imageViewer
         countLabel.Text = numOfFiles
         Dim oDirInfo As New DirectoryInfo("\My Documents\" & ComboBoxFolders.Text)
         For Each oItem As FileSystemInfo In oDirInfo.GetFileSystemInfos
-            Me.ComboBoxFiles.Items.Add(oItem.ToString)
+            Me.ComboBoxFiles.Items.Add(oItem.Name)
             numOfFiles = numOfFiles + 1
             countLabel.Text = numOfFiles
 
@@ -160,14 +160,14 @@ Public Class imageViewer
             ' gaps. For example, with "notes.txt" then "cat.jpg", cat.jpg is stored as 2 and slot
             ' 1 stays empty.
             filenumber += 1
-            totfile = oItem.ToString
+            totfile = oItem.Name
             If IsNothing(totfile) Then
             Else
                 checkExtension()
                 If extensionResult = 1 Then
                     ' Built from the combo text, so the stored path always points into the
                     ' currently selected folder.
-                    bgPath = "\My Documents\" & ComboBoxFolders.Text & "\" & totfile
+                    bgPath = "/My Documents/" & ComboBoxFolders.Text & "/" & totfile
                     writePathInfo()
                 End If
             End If

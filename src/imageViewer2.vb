@@ -110,8 +110,8 @@ Public Class imageViewer2
             getPath()
             ' bgPath stays Nothing when no row matches, and that box stays empty. New Bitmap
             ' throws if the stored path cannot be opened, and nothing here catches it.
-            If bgPath IsNot Nothing Then
-                PictureBox1.Image = New Bitmap(bgPath)
+            If imageViewer.bgPath IsNot Nothing Then
+                PictureBox1.Image = New Bitmap(imageViewer.bgPath)
 
             End If
 
@@ -120,8 +120,8 @@ Public Class imageViewer2
         If PictureBox2.Image Is Nothing Then
             filenumber = 11
             getPath()
-            If bgPath IsNot Nothing Then
-                PictureBox2.Image = New Bitmap(bgPath)
+            If imageViewer.bgPath IsNot Nothing Then
+                PictureBox2.Image = New Bitmap(imageViewer.bgPath)
 
             End If
         End If
@@ -129,8 +129,8 @@ Public Class imageViewer2
         If PictureBox3.Image Is Nothing Then
             filenumber = 12
             getPath()
-            If bgPath IsNot Nothing Then
-                PictureBox3.Image = New Bitmap(bgPath)
+            If imageViewer.bgPath IsNot Nothing Then
+                PictureBox3.Image = New Bitmap(imageViewer.bgPath)
 
             End If
         End If
@@ -138,8 +138,8 @@ Public Class imageViewer2
         If PictureBox4.Image Is Nothing Then
             filenumber = 13
             getPath()
-            If bgPath IsNot Nothing Then
-                PictureBox4.Image = New Bitmap(bgPath)
+            If imageViewer.bgPath IsNot Nothing Then
+                PictureBox4.Image = New Bitmap(imageViewer.bgPath)
             End If
 
         End If
@@ -148,16 +148,16 @@ Public Class imageViewer2
         If PictureBox5.Image Is Nothing Then
             filenumber = 14
             getPath()
-            If bgPath IsNot Nothing Then
-                PictureBox5.Image = New Bitmap(bgPath)
+            If imageViewer.bgPath IsNot Nothing Then
+                PictureBox5.Image = New Bitmap(imageViewer.bgPath)
             End If
 
         End If
         If PictureBox6.Image Is Nothing Then
             filenumber = 15
             getPath()
-            If bgPath IsNot Nothing Then
-                PictureBox6.Image = New Bitmap(bgPath)
+            If imageViewer.bgPath IsNot Nothing Then
+                PictureBox6.Image = New Bitmap(imageViewer.bgPath)
             End If
         End If
         Me.Text = "Working."
@@ -166,8 +166,8 @@ Public Class imageViewer2
             getPath()
 
 
-            If bgPath IsNot Nothing Then
-                PictureBox7.Image = New Bitmap(bgPath)
+            If imageViewer.bgPath IsNot Nothing Then
+                PictureBox7.Image = New Bitmap(imageViewer.bgPath)
             End If
         End If
         If PictureBox8.Image Is Nothing Then
@@ -175,8 +175,8 @@ Public Class imageViewer2
             getPath()
 
 
-            If bgPath IsNot Nothing Then
-                PictureBox8.Image = New Bitmap(bgPath)
+            If imageViewer.bgPath IsNot Nothing Then
+                PictureBox8.Image = New Bitmap(imageViewer.bgPath)
             End If
         End If
         Me.Text = "Working..."
@@ -185,8 +185,8 @@ Public Class imageViewer2
             getPath()
 
 
-            If bgPath IsNot Nothing Then
-                PictureBox9.Image = New Bitmap(bgPath)
+            If imageViewer.bgPath IsNot Nothing Then
+                PictureBox9.Image = New Bitmap(imageViewer.bgPath)
             End If
         End If
 
@@ -201,7 +201,7 @@ Public Class imageViewer2
     ''' </summary>
     Sub getPath()
 
-        bgPath = Nothing
+        imageViewer.bgPath = Nothing
         Dim conn As SqlCeConnection
         Dim command As SqlCeCommand
         Dim dReader As SqlCeDataReader
@@ -216,17 +216,17 @@ Public Class imageViewer2
         ' If several rows share the same file_num, the last one read wins.
         While (dReader.Read())
             Me.Text = "Working.."
-            bgPath = dReader.Item("file_loc")
+            imageViewer.bgPath = dReader.Item("file_loc")
         End While
         Me.Text = "ValleMex"
         dReader.Close()
         conn.Close()
-        If bgPath Is Nothing Then
+        If imageViewer.bgPath Is Nothing Then
 
         Else
             ' Trailing spaces are trimmed from the stored location before it is used as a file
             ' path.
-            bgPath = bgPath.TrimEnd
+            imageViewer.bgPath = imageViewer.bgPath.TrimEnd
         End If
     End Sub
     Sub clearPicboxes()

@@ -2,6 +2,7 @@ Imports System.Drawing
 Imports System.Windows.Forms
 Imports System.ComponentModel
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class imageViewer3a
     Inherits System.Windows.Forms.Form
 

@@ -111,28 +111,28 @@ Partial Public Class imageViewer3a
 			' Thumbnails 1 to 9 on this page use file numbers 19 to 27, in order.
 			getPath()
 			' With no row for this number the box stays empty.
-			If bgPath Is Nothing Then
+			If imageViewer.bgPath Is Nothing Then
 			Else
 				' The Bitmap constructor throws if the file is missing or is not a readable image.
-				PictureBox1.Image = New Drawing.Bitmap(bgPath)
+				PictureBox1.Image = New Drawing.Bitmap(imageViewer.bgPath)
 			End If
 		End If
 
 		If PictureBox2.Image Is Nothing Then
 			filenumber = 20
 			getPath()
-			If bgPath Is Nothing Then
+			If imageViewer.bgPath Is Nothing Then
 			Else
-				PictureBox2.Image = New Drawing.Bitmap(bgPath)
+				PictureBox2.Image = New Drawing.Bitmap(imageViewer.bgPath)
 			End If
 		End If
 
 		If PictureBox3.Image Is Nothing Then
 			filenumber = 21
 			getPath()
-			If bgPath Is Nothing Then
+			If imageViewer.bgPath Is Nothing Then
 			Else
-				PictureBox3.Image = New Drawing.Bitmap(bgPath)
+				PictureBox3.Image = New Drawing.Bitmap(imageViewer.bgPath)
 			End If
 		End If
 
@@ -141,27 +141,27 @@ Partial Public Class imageViewer3a
 		If PictureBox4.Image Is Nothing Then
 			filenumber = 22
 			getPath()
-			If bgPath Is Nothing Then
+			If imageViewer.bgPath Is Nothing Then
 			Else
-				PictureBox4.Image = New Drawing.Bitmap(bgPath)
+				PictureBox4.Image = New Drawing.Bitmap(imageViewer.bgPath)
 			End If
 		End If
 
 		If PictureBox5.Image Is Nothing Then
 			filenumber = 23
 			getPath()
-			If bgPath Is Nothing Then
+			If imageViewer.bgPath Is Nothing Then
 			Else
-				PictureBox5.Image = New Drawing.Bitmap(bgPath)
+				PictureBox5.Image = New Drawing.Bitmap(imageViewer.bgPath)
 			End If
 		End If
 
 		If PictureBox6.Image Is Nothing Then
 			filenumber = 24
 			getPath()
-			If bgPath Is Nothing Then
+			If imageViewer.bgPath Is Nothing Then
 			Else
-				PictureBox6.Image = New Drawing.Bitmap(bgPath)
+				PictureBox6.Image = New Drawing.Bitmap(imageViewer.bgPath)
 			End If
 		End If
 
@@ -170,18 +170,18 @@ Partial Public Class imageViewer3a
 		If PictureBox7.Image Is Nothing Then
 			filenumber = 25
 			getPath()
-			If bgPath Is Nothing Then
+			If imageViewer.bgPath Is Nothing Then
 			Else
-				PictureBox7.Image = New Drawing.Bitmap(bgPath)
+				PictureBox7.Image = New Drawing.Bitmap(imageViewer.bgPath)
 			End If
 		End If
 
 		If PictureBox8.Image Is Nothing Then
 			filenumber = 26
 			getPath()
-			If bgPath Is Nothing Then
+			If imageViewer.bgPath Is Nothing Then
 			Else
-				PictureBox8.Image = New Drawing.Bitmap(bgPath)
+				PictureBox8.Image = New Drawing.Bitmap(imageViewer.bgPath)
 			End If
 		End If
 
@@ -190,9 +190,9 @@ Partial Public Class imageViewer3a
 		If PictureBox9.Image Is Nothing Then
 			filenumber = 27
 			getPath()
-			If bgPath Is Nothing Then
+			If imageViewer.bgPath Is Nothing Then
 			Else
-				PictureBox9.Image = New Drawing.Bitmap(bgPath)
+				PictureBox9.Image = New Drawing.Bitmap(imageViewer.bgPath)
 			End If
 		End If
 
@@ -200,7 +200,7 @@ Partial Public Class imageViewer3a
 	End Sub
 	Public Sub getPath()
 		' Reset first so a file number with no row gives Nothing rather than the previous path.
-		bgPath = Nothing
+		imageViewer.bgPath = Nothing
 		' A new connection is opened and closed on every call, once per thumbnail.
 		Dim mycon As New SqlCeConnection("Data Source=\My Documents\p_sketch_dbase.sdf")
 		mycon.Open()
@@ -211,16 +211,16 @@ Partial Public Class imageViewer3a
 		' If several rows share a number, the last one read wins.
 		While myDataReader.Read()
 			Me.Text = "Working.."
-			bgPath = myDataReader("file_loc")
+			imageViewer.bgPath = myDataReader("file_loc")
 		End While
 		Me.Text = "ValleMex"
 		myDataReader.Close()
 		mycon.Close()
 
-		If bgPath Is Nothing Then
+		If imageViewer.bgPath Is Nothing Then
 		Else
 			' Trailing spaces are removed so the value can be opened as a file path.
-			bgPath = bgPath.TrimEnd()
+			imageViewer.bgPath = imageViewer.bgPath.TrimEnd()
 		End If
 	End Sub
 	Public Sub clearPicboxes()
