@@ -800,8 +800,9 @@ Partial Public Class home
 
 
         ' DrawImage takes the destination rectangle before the source. So the area described
-        ' by rectDest is read from m_BufferBitmap and stretched over rectSource.
-        g2.DrawImage(m_BufferBitmap, rectSource, rectDest, GraphicsUnit.Pixel)
+        ' by rectDest is read from a copy of m_BufferBitmap, since g2 draws into that same
+        ' bitmap, and stretched over rectSource.
+        g2.DrawImage(New Bitmap(m_BufferBitmap), rectSource, rectDest, GraphicsUnit.Pixel)
 
         DrawForm(Me.CreateGraphics())
         getLastTool()
