@@ -261,7 +261,8 @@ Public Class DrawingTests
                     If i = 0 Then Tap(main, "fastRenderRadioButton")
                     Tap(main, closers(i))
                     Assert.True(ruler.Enabled)
-                    WaitFor(Function() Not Shown(main, panels(i)))
+                    Dim panel As String = panels(i)
+                    WaitFor(Function() Not Shown(main, panel))
                 Next
                 Assert.False(Value(main, "dynamicRenderRadioButton").Checked)
                 Drag(main, 50, 100, 150, 100)

@@ -2,6 +2,7 @@ Imports System.IO
 
 <Collection("Windows")>
 Public Class ImportTests
+    Implements IDisposable
     Private Shared ReadOnly Colours As Color() = {Color.Red, Color.Blue, Color.Green, Color.Yellow, Color.Purple, Color.Orange, Color.Teal, Color.Navy, Color.Maroon, Color.Olive, Color.Silver, Color.Fuchsia, Color.Lime, Color.Aqua, Color.Gray, Color.Brown, Color.Pink, Color.Gold, Color.Coral, Color.Khaki}
 
     ''' <summary>A folder of \My Documents holding one photo of each of the first count colours.</summary>
@@ -20,6 +21,20 @@ Public Class ImportTests
             Return picture.GetPixel(5, 5)
         End Using
     End Function
+
+    ''' <summary>Drops the photo folders the tests made in \My Documents.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each made As String In Directory.GetDirectories("/My Documents")
+            If Text.RegularExpressions.Regex.IsMatch(Path.GetFileName(made), "^(Photos|Files|Mixed)\d{15,}$") Then Directory.Delete(made, True)
+        Next
+    End Sub
+
+    ''' <summary>The sketch's line over the photo, with "Show Background With My Sketch" checked.</summary>
+    Private Shared Sub SketchOver(ByVal main As Form, ByVal colour As Color)
+        Assert.Equal(colour.ToArgb(), Pixel(main, 150, 200).ToArgb())
+        Assert.Equal(Color.Black.ToArgb(), Pixel(main, 100, 100).ToArgb())
+        Assert.Equal("True|False|False", Checked(main))
+    End Sub
 
     Private Shared Function Checked(ByVal main As Form) As String
         Return String.Join("|", {"ShowBG_W_PicMenuItem", "showBG_MenuItem", "hideBG_MenuItem"}.Select(Function(item) Value(main, item).Checked.ToString()))
@@ -70,9 +85,7 @@ Public Class ImportTests
                 FileToOpen = sky
                 Menu(main, "As A Background")
                 Assert.Equal({sky}, Background(main))
-                Assert.Equal(Color.Blue.ToArgb(), Pixel(main, 150, 200).ToArgb())
-                Assert.Equal(Color.Black.ToArgb(), Pixel(main, 100, 100).ToArgb())
-                Assert.Equal("True|False|False", Checked(main))
+                SketchOver(main, Color.Blue)
             End Sub)
     End Sub
 
@@ -94,10 +107,8 @@ Public Class ImportTests
                 Tap(page, "Button1")
                 Assert.Equal("Page 1", Value(page, "page").Text)
                 Pick(page, 2)
-                Assert.Equal(Recorded(2).ToArgb(), Pixel(main, 150, 200).ToArgb())
-                Assert.Equal(Color.Black.ToArgb(), Pixel(main, 100, 100).ToArgb())
+                SketchOver(main, Recorded(2))
                 Assert.Single(Background(main))
-                Assert.Equal("True|False|False", Checked(main))
                 Menu(page, "Home")
                 Assert.True(Tracked("frmhome").Visible)
                 Assert.NotSame(main, Tracked("frmhome"))
@@ -150,9 +161,7 @@ Public Class ImportTests
                 Assert.Equal(Color.White.ToArgb(), Pixel(main, 150, 200).ToArgb())
                 Assert.Equal(Color.Black.ToArgb(), Pixel(main, 100, 100).ToArgb())
                 Menu(main, "Show Background With My Sketch")
-                Assert.Equal("True|False|False", Checked(main))
-                Assert.Equal(Color.Blue.ToArgb(), Pixel(main, 150, 200).ToArgb())
-                Assert.Equal(Color.Black.ToArgb(), Pixel(main, 100, 100).ToArgb())
+                SketchOver(main, Color.Blue)
             End Sub)
     End Sub
 
@@ -174,9 +183,7 @@ Public Class ImportTests
                 Menu(main, "Load A Drawing")
                 Value(main, "ComboBoxBoards").SelectedItem = name
                 WaitFor(Function() Value(main, "newPicName") = name)
-                Assert.Equal(Color.Blue.ToArgb(), Pixel(main, 150, 200).ToArgb())
-                Assert.Equal(Color.Black.ToArgb(), Pixel(main, 100, 100).ToArgb())
-                Assert.Equal("True|False|False", Checked(main))
+                SketchOver(main, Color.Blue)
             End Sub)
     End Sub
 
