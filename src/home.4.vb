@@ -568,6 +568,8 @@ Partial Public Class home
 
                     If Not m_Drawing Then Exit Sub
                     m_Drawing = False
+                    ' A click without a drag selects no area, and the selection goes on.
+                    If e.X = line1_x1 Or e.Y = line1_y1 Then Exit Sub
 
                     ' For rectangles and ellipses, mouseXpos and mouseYpos hold the drag size, not
                     ' the end point. writeInfo stores them in x2 and y2, so those columns mean
@@ -575,8 +577,8 @@ Partial Public Class home
                     mouseXpos = e.X - line1_x1
                     mouseYpos = e.Y - line1_y1
 
-                    heightOfSelectedArea = e.X - line1_x1
-                    widthOfSelectedArea = e.Y - line1_y1
+                    heightOfSelectedArea = e.Y - line1_y1
+                    widthOfSelectedArea = e.X - line1_x1
 
                     ' The zoom factor is the form size divided by the selected extent. A 480-wide
                     ' form and an extent of 60 give a factor of 8.
@@ -584,8 +586,8 @@ Partial Public Class home
                     zoomYFactor = Me.Height / heightOfSelectedArea
                     realXposOfSelectedArea = line1_x1
                     realYposOfSelectedArea = line1_y1
-                    oldHeight = CInt(e.X - line1_x1)
-                    oldWidth = CInt(e.Y - line1_y1)
+                    oldHeight = CInt(e.Y - line1_y1)
+                    oldWidth = CInt(e.X - line1_x1)
 
                 Else
                     If Not m_Drawing Then Exit Sub
@@ -600,10 +602,10 @@ Partial Public Class home
                         line1_x1 = (line1_x1 / zoomXFactor) + realXposOfSelectedArea - offset
                         line1_y1 = (line1_y1 / zoomYFactor) + realYposOfSelectedArea - offset
 
-                        ' line1_x1 has already been converted at this point, so the size is
-                        ' measured from the converted start point.
-                        mouseXpos = (e.X / zoomXFactor) + realXposOfSelectedArea - line1_x1
-                        mouseYpos = (e.Y / zoomYFactor) + realYposOfSelectedArea - line1_y1
+                        ' line1_x1 has already been converted at this point, so the end point is
+                        ' converted the same way and the size measured from the converted start.
+                        mouseXpos = (e.X / zoomXFactor) + realXposOfSelectedArea - offset - line1_x1
+                        mouseYpos = (e.Y / zoomYFactor) + realYposOfSelectedArea - offset - line1_y1
 
                         writeInfo()
 
@@ -617,12 +619,12 @@ Partial Public Class home
                 If selectingZoomArea = 1 Then
                     selectingZoomArea = 0
                     zoomGlass.Image = New Bitmap(strAppDir & "/magGlass.jpg")
-                    zoomHeight = mouseXpos
-                    zoomWidth = mouseYpos
+                    zoomHeight = mouseYpos
+                    zoomWidth = mouseXpos
 
 
-                    widthOfSelectedArea = e.Y - line1_y1
-                    heightOfSelectedArea = e.X - line1_x1
+                    widthOfSelectedArea = e.X - line1_x1
+                    heightOfSelectedArea = e.Y - line1_y1
 
                     ZoomImage()
                 End If
@@ -639,8 +641,8 @@ Partial Public Class home
                     line1_x1 = (line1_x1 / zoomXFactor) + realXposOfSelectedArea - offset
                     line1_y1 = (line1_y1 / zoomYFactor) + realYposOfSelectedArea - offset
 
-                    mouseXpos = (e.X / zoomXFactor) + realXposOfSelectedArea - line1_x1
-                    mouseYpos = (e.Y / zoomYFactor) + realYposOfSelectedArea - line1_y1
+                    mouseXpos = (e.X / zoomXFactor) + realXposOfSelectedArea - offset - line1_x1
+                    mouseYpos = (e.Y / zoomYFactor) + realYposOfSelectedArea - offset - line1_y1
 
                     writeInfo()
 
@@ -659,8 +661,8 @@ Partial Public Class home
                     line1_x1 = (line1_x1 / zoomXFactor) + realXposOfSelectedArea - offset
                     line1_y1 = (line1_y1 / zoomYFactor) + realYposOfSelectedArea - offset
 
-                    mouseXpos = (e.X / zoomXFactor) + realXposOfSelectedArea - line1_x1
-                    mouseYpos = (e.Y / zoomYFactor) + realYposOfSelectedArea - line1_y1
+                    mouseXpos = (e.X / zoomXFactor) + realXposOfSelectedArea - offset - line1_x1
+                    mouseYpos = (e.Y / zoomYFactor) + realYposOfSelectedArea - offset - line1_y1
 
                     writeInfo()
                 Else
@@ -679,8 +681,8 @@ Partial Public Class home
                     line1_x1 = (line1_x1 / zoomXFactor) + realXposOfSelectedArea - offset
                     line1_y1 = (line1_y1 / zoomYFactor) + realYposOfSelectedArea - offset
 
-                    mouseXpos = (e.X / zoomXFactor) + realXposOfSelectedArea - line1_x1
-                    mouseYpos = (e.Y / zoomYFactor) + realYposOfSelectedArea - line1_y1
+                    mouseXpos = (e.X / zoomXFactor) + realXposOfSelectedArea - offset - line1_x1
+                    mouseYpos = (e.Y / zoomYFactor) + realYposOfSelectedArea - offset - line1_y1
 
                     writeInfo()
                 Else

@@ -211,6 +211,8 @@ Partial Public Class home
         m_BufferGraphics.DrawImage(myImage, targetRectangle, original, GraphicsUnit.Pixel)
 
         imageAsBitmap = New Bitmap(myImage)
+        imageAsBitmap.Dispose()
+        myImage.Dispose()
         ' The form is shown once with only the background before any shapes are read.
         DrawForm(Me.CreateGraphics())
         Dim con2 As New SqlCeConnection("Data Source=\My Documents\p_sketch_dbase.sdf")
@@ -761,17 +763,18 @@ Partial Public Class home
         ' fetch the last drawn line by searching for the highest id#
         Dim rdr3 As SqlCeDataReader
         Dim sql3 As String
-        sql3 = "SELECT line_id FROM shape WHERE pic_name = @pic_name "
+        sql3 = "SELECT line_id FROM shape WHERE pic_name = @pic_name ORDER BY line_id"
         cmd = New SqlCeCommand(sql3, con)
         cmd.Parameters.AddWithValue("@pic_name", If(newPicName, ""))
         rdr3 = cmd.ExecuteReader()
 
-        ' shapeLineId ends up holding the line_id of the last row the reader returns.
+        ' shapeLineId ends up holding the line_id of the last row the reader returns, the highest.
         While rdr3.Read()
             'Set the value of shapeLineId to latest line_id that's stored in the db for
             'the active picture.
             shapeLineId = CType(rdr3("line_id"), Integer)
         End While
+        rdr3.Close()
 
         ' delete the last-drawn shape (x1, y1, x2, y2) from the database table
         sql3 = "DELETE FROM shape WHERE line_id = @line_id "

@@ -517,7 +517,7 @@ Partial Public Class home
             Dim myConn As New SqlServerCe.SqlCeConnection("Data Source=\My Documents\p_sketch_dbase.sdf")
             myConn.Open()
             Dim strSql As String
-            strSql = "SELECT line_id FROM shape WHERE pic_name = @pic_name "
+            strSql = "SELECT line_id FROM shape WHERE pic_name = @pic_name ORDER BY line_id"
             Dim myCmd As New SqlCeCommand(strSql, myConn)
             myCmd.Parameters.AddWithValue("@pic_name", If(newPicName, String.Empty))
             Dim myReader As SqlCeDataReader = myCmd.ExecuteReader()
@@ -528,6 +528,7 @@ Partial Public Class home
             While myReader.Read()
                 shapeLineId = CInt(myReader("line_id"))
             End While
+            myReader.Close()
 
 
             Me.Text = "Working..."
@@ -796,13 +797,15 @@ Partial Public Class home
         Dim rectDest As New Drawing.Rectangle(line1_x1, line1_y1, CInt(zoomWidth / zoomFactor), CInt(zoomHeight / zoomFactor))
 
 
-        rectSource = New Drawing.Rectangle(straight_line.Height, Panel1.Width, Me.Width, Me.Height)
+        rectSource = New Drawing.Rectangle(Panel1.Width, straight_line.Height, Me.Width, Me.Height)
 
 
         ' DrawImage takes the destination rectangle before the source. So the area described
         ' by rectDest is read from a copy of m_BufferBitmap, since g2 draws into that same
         ' bitmap, and stretched over rectSource.
-        g2.DrawImage(New Bitmap(m_BufferBitmap), rectSource, rectDest, GraphicsUnit.Pixel)
+        Dim bufferCopy As New Bitmap(m_BufferBitmap)
+        g2.DrawImage(bufferCopy, rectSource, rectDest, GraphicsUnit.Pixel)
+        bufferCopy.Dispose()
 
         DrawForm(Me.CreateGraphics())
         getLastTool()
@@ -849,6 +852,7 @@ Partial Public Class home
         ' down into oldXpos, oldYpos, oldWidth, oldHeight. With an 800 by 600 region and an
         ' old area of 200 by 150, every 4 pixels become 1.
         g.DrawImage(myBitmap2, rectDest, rectSource, GraphicsUnit.Pixel)
+        g.Dispose()
 
         DrawForm(Me.CreateGraphics())
         myBitmap2.Dispose()
@@ -1043,7 +1047,8 @@ Partial Public Class home
         If importFileName Is Nothing Then
             Dim status As MsgBoxResult
             status = MsgBox("A background picture must be selected before it can be displayed.  Please select 'Import A Photo' from the menu.", , "ValleMex")
-            ' With no background to show, the checkmarks fall back to the hide item.
+            ' With no background to show, the state and the checkmarks fall back to hide.
+            backgroundVisible = 0
             hideBG_MenuItem.Checked = True
 
 

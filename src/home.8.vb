@@ -93,6 +93,8 @@ Partial Public Class home
             m_BufferGraphics.DrawImage(imagey, rectDestColor, rectSourceColor, GraphicsUnit.Pixel)
             Dim bg_picBox As New Bitmap(imagey)
             DrawForm(Me.CreateGraphics)
+            bg_picBox.Dispose()
+            imagey.Dispose()
         End If
 
     End Sub
@@ -102,10 +104,12 @@ Partial Public Class home
         hideBG_MenuItem.Checked = False
         showBG_MenuItem.Checked = True
         ShowBG_W_PicMenuItem.Checked = False
-        ' With no picture name set, the check marks go back to "hide" and nothing is drawn.
+        ' With no picture name set, the state and the check marks go back to "hide" and nothing
+        ' is drawn.
         If importFileName Is Nothing Then
             Dim MsgBoxResult As MsgBoxResult
             MsgBoxResult = MsgBox("A background picture must be selected before it can be displayed.  Please select 'Import A Photo' from the menu.", MsgBoxStyle.OkOnly, "ValleMex")
+            backgroundVisible = 0
             hideBG_MenuItem.Checked = True
             showBG_MenuItem.Checked = False
             ShowBG_W_PicMenuItem.Checked = False
@@ -140,6 +144,8 @@ Partial Public Class home
         m_BufferGraphics.DrawImage(imagey, rectDestColor, rectSourceColor, GraphicsUnit.Pixel)
         Dim bg_picBox As New Bitmap(imagey)
         DrawForm(Me.CreateGraphics)
+        bg_picBox.Dispose()
+        imagey.Dispose()
 
     End Sub
 

@@ -217,9 +217,15 @@ Public Class DrawingTests
                 Dim main As Form = Home()
                 Tap(main, "ruler2")
                 Drag(main, 60, 100, 160, 100)
+                Drag(main, 60, 31, 160, 31)
                 Menu(main, "Zoom In")
+                ' A click selects no area; the selection goes on.
+                Drag(main, 90, 80, 90, 80)
+                Assert.False(Shown(main, "normalViewPanel"))
                 Drag(main, 90, 80, 130, 120)
                 Assert.True(Shown(main, "normalViewPanel"))
+                ' The zoomed view covers the canvas from its top, below the tool bar.
+                Assert.Equal(Color.White.ToArgb(), Pixel(main, 100, 30).ToArgb())
                 ' The 40 x 40 area from (90, 80) fills the canvas, so the 4 wide line through
                 ' y 100 becomes a band some 30 high across it.
                 For Each y As Integer In {180, 188, 196}
@@ -231,7 +237,7 @@ Public Class DrawingTests
                 Drag(main, 50, 150, 200, 150)
                 Tap(main, "rectangle")
                 Drag(main, 60, 120, 120, 184)
-                Assert.Equal({"60|100|160|100|1|4|1", "93|94|118|94|1|4|1", "95|90|15|13|1|4|2"}, Shapes(main))
+                Assert.Equal({"60|100|160|100|1|4|1", "60|31|160|31|1|4|1", "93|94|118|94|1|4|1", "95|90|10|8|1|4|2"}, Shapes(main))
                 Tap(main, "normalViewButton")
                 WaitFor(Function() Not Shown(main, "normalViewPanel"))
                 Assert.Equal(Color.Black.ToArgb(), Pixel(main, 70, 100).ToArgb())
@@ -240,9 +246,16 @@ Public Class DrawingTests
                 Tap(main, "zoomGlass")
                 Drag(main, 90, 80, 130, 120)
                 Assert.True(Near(Color.Black, Pixel(main, 60, 188)))
+                WaitFor(Function() Not Value(main, "normalViewTimer").Enabled)
                 Menu(main, "Normal View")
                 WaitFor(Function() Not Shown(main, "normalViewPanel"))
                 Assert.Equal(Color.White.ToArgb(), Pixel(main, 60, 188).ToArgb())
+                ' A wide, low area: the line through its middle is drawn across the middle.
+                Tap(main, "zoomGlass")
+                Drag(main, 90, 90, 130, 110)
+                Dim middle As Integer = (30 + main.Height) \ 2
+                Assert.True(Near(Color.Black, Pixel(main, 100, middle)))
+                Assert.Equal(Color.White.ToArgb(), Pixel(main, 250, middle - main.Height \ 4).ToArgb())
             End Sub)
     End Sub
 
