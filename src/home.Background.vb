@@ -99,7 +99,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub MenuItem27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles showBG_MenuItem.Click
+    Private Sub showBG_MenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles showBG_MenuItem.Click
         backgroundVisible = 1
         hideBG_MenuItem.Checked = False
         showBG_MenuItem.Checked = True
@@ -192,7 +192,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub MenuItem23_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
+    Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
         disableTools()
 
         panel_ymov = -2
@@ -202,7 +202,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub MenuItem24_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem24.Click
+    Private Sub MenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem24.Click
         disableTools()
 
         ' A negative step slides the import panel in from the right.
@@ -224,7 +224,7 @@ Partial Public Class home
         End If
     End Sub
 
-    Private Sub Button14_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
 
         panel_xmov = 2
         ' After sliding in, the position stops up to 2 below the open limit. Adding 4 first means

@@ -6,7 +6,7 @@ Imports System.IO
 Partial Public Class home
     Inherits System.Windows.Forms.Form
 
-    Private Sub PictureBox3_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles undo_btn.Click
+    Private Sub undo_btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles undo_btn.Click
         deselectAllRulers()
         ' Rulers are deselected first. The last tool, ruler and colour are restored after the
         ' undo so drawing continues with the same settings.
@@ -18,7 +18,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub PictureBox3_Click_3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aqua.Click
+    Private Sub aqua_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aqua.Click
 
         colorBarTimer.Enabled = False
 
@@ -35,7 +35,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub PictureBox3_Click_4(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fuchsia.Click
+    Private Sub fuchsia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fuchsia.Click
         colorBarTimer.Enabled = False
 
         deselectAllColors()
@@ -83,7 +83,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cancelBtn.Click
+    Private Sub cancelBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cancelBtn.Click
         panel_ymov = 2
         loadPicPanel_ypos += 4
         loadPicPanelTimer.Enabled = True
@@ -228,7 +228,7 @@ Partial Public Class home
         End If
     End Sub
 
-    Private Sub PictureBox3_Click_5(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles eraser_mini.Click
+    Private Sub eraser_mini_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles eraser_mini.Click
         deselectAllRulers()
         deselectAllTools()
         eraser_mini.Image = New Bitmap(strAppDir & "/eraser_mini_on.jpg")
@@ -246,7 +246,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yesButton.Click
+    Private Sub yesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yesButton.Click
         deletePic()
         ' Clearing importFileName sends later redraws down the loadPic2 path, without a
         ' background.
@@ -258,7 +258,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles noButton.Click
+    Private Sub noButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles noButton.Click
         panel_ymov = 2
         erasePicPanel_ypos += 4
         erasePicPanelTimer.Enabled = True
@@ -301,7 +301,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         panel_ymov = 2
         ' The extra 4 pushes the position past the open-stop limit. When opening stopped, the
         ' position was within 2 below straight_line.Height + 5. Without the nudge, the first
@@ -358,7 +358,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         panel_ymov = 2
         helpPencilPanel_ypos += 4
         helpPencilTimer.Enabled = True
@@ -390,7 +390,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         panel_ymov = 2
         helpUndoPanel_ypos += 4
         helpUndoTimer.Enabled = True
@@ -680,7 +680,7 @@ Partial Public Class home
         MyBase.OnPaint(e)
     End Sub
 
-    Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles normalViewMenuItem.Click
+    Private Sub normalViewMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles normalViewMenuItem.Click
         ' The buffer is saved before the reload below redraws it. postZoom.bmp is the zoomed
         ' view that loadBmp reads back.
         m_BufferBitmap.Save(strAppDir & "/Images/postZoom.bmp", ImageFormat.Bmp)
@@ -743,7 +743,7 @@ Partial Public Class home
     End Sub
 
 
-    Private Sub PictureBox17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zoomGlass.Click
+    Private Sub zoomGlass_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zoomGlass.Click
         deselectAllRulers()
         zoomGlass.Image = New Bitmap(strAppDir & "/magGlass_on.jpg")
         zoomFactor = 1
@@ -751,7 +751,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles normalViewButton.Click
+    Private Sub normalViewButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles normalViewButton.Click
         panel_xmov = 2
         'Update panel location
         normalViewPanel_xpos += 4
@@ -1016,7 +1016,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub MenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles hideBG_MenuItem.Click
+    Private Sub hideBG_MenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles hideBG_MenuItem.Click
         backgroundVisible = 0
 
 
@@ -1036,7 +1036,7 @@ Partial Public Class home
         End If
     End Sub
 
-    Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowBG_W_PicMenuItem.Click
+    Private Sub ShowBG_W_PicMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowBG_W_PicMenuItem.Click
         backgroundVisible = 1
 
 

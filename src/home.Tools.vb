@@ -52,7 +52,7 @@ Partial Public Class home
     End Sub
 
 
-    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles straight_line.Click
+    Private Sub straight_line_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles straight_line.Click
         'straight line tool
         mouseOn = 1
         ' The tools must be reset before the "on" image is set below; in the other order, the
@@ -66,7 +66,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles curved_line.Click
+    Private Sub curved_line_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles curved_line.Click
         'curved line tool
         mouseOn = 1
         deselectAllTools()
@@ -75,7 +75,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub rectangle_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rectangle.Click
+    Private Sub rectangle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rectangle.Click
         'rectangle
         mouseOn = 1
         deselectAllTools()
@@ -83,7 +83,7 @@ Partial Public Class home
         rectangle.Image = New Bitmap(strAppDir & "/rectangle_on.jpg")
     End Sub
 
-    Private Sub PictureBox2_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filledRect.Click
+    Private Sub filledRect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filledRect.Click
         'filled rectangle
 
         mouseOn = 1
@@ -375,7 +375,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub PictureBox1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles circle.Click
+    Private Sub circle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles circle.Click
         'circle tool
         mouseOn = 1
         deselectAllTools()
@@ -782,7 +782,7 @@ Partial Public Class home
         End If
     End Sub
 
-    Private Sub PictureBox1_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tan.Click
+    Private Sub tan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tan.Click
         colorBarTimer.Enabled = False
         'choose orange as color
         deselectAllColors()
@@ -795,7 +795,7 @@ Partial Public Class home
         eraserUsedLast = 0
     End Sub
 
-    Private Sub PictureBox2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles brown.Click
+    Private Sub brown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles brown.Click
         colorBarTimer.Enabled = False
         'choose brown as color
         deselectAllColors()
@@ -808,7 +808,7 @@ Partial Public Class home
         eraserUsedLast = 0
     End Sub
 
-    Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles purple.Click
+    Private Sub purple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles purple.Click
         colorBarTimer.Enabled = False
         'choose purple as color
         deselectAllColors()
@@ -821,7 +821,7 @@ Partial Public Class home
         eraserUsedLast = 0
     End Sub
 
-    Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pink.Click
+    Private Sub pink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pink.Click
         colorBarTimer.Enabled = False
         'choose pink as color
         deselectAllColors()
@@ -834,7 +834,7 @@ Partial Public Class home
         eraserUsedLast = 0
     End Sub
 
-    Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yellow.Click
+    Private Sub yellow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles yellow.Click
         colorBarTimer.Enabled = False
         'choose yellow as color
         deselectAllColors()
@@ -860,7 +860,7 @@ Partial Public Class home
         eraserUsedLast = 0
     End Sub
 
-    Private Sub PictureBox1_Click_3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
 
         ' The other bar timer is stopped first, so only this slide drives the bar.
         If activeColorBarTimer.Enabled Then
@@ -884,7 +884,7 @@ Partial Public Class home
 
     End Sub
 
-    Private Sub PictureBox3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filledCircle.Click
+    Private Sub filledCircle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filledCircle.Click
         'filled circle
 
         mouseOn = 1

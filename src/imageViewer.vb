@@ -30,7 +30,7 @@ Public Class imageViewer
     ''' same designed size (50 x 50 in the designer). They are recorded before any animation runs,
     ''' so the grow timers can restore the designed size.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub imageViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         picbox1_StartWidth = PictureBox1.Width
         picbox1_StartHeight = PictureBox1.Height
         picbox2_StartWidth = PictureBox1.Width
@@ -66,7 +66,7 @@ Public Class imageViewer
         formTracker.frmhome.Show()
     End Sub
 
-    Private Sub ComboBoxBoards_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxFolders.SelectedIndexChanged
+    Private Sub ComboBoxFolders_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxFolders.SelectedIndexChanged
         selectedFolder = ComboBoxFolders.SelectedIndex
         ' The boxes are cleared and the table emptied before loading. Otherwise rows from the
         ' previous folder would still match file numbers 1 to 27 and show up in the new folder's

@@ -52,7 +52,7 @@ Public Class imageViewer2
     ''' do not update it.
     ''' </summary>
     Public Shared totfile As String = filename & filenumber
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub imageViewer2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Every box's restore size is copied from PictureBox1. That restores each box correctly
         ' only while all nine keep the same designer size of 50x50.

@@ -52,7 +52,7 @@ Partial Public Class imageViewer3a
 	Dim picbox9_StartWidth As Integer
 	Dim picbox9_StartHeight As Integer
 
-	Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+	Private Sub imageViewer3a_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 		picbox1_StartWidth = PictureBox1.Width
 		picbox1_StartHeight = PictureBox1.Height
