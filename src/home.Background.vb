@@ -87,13 +87,11 @@ Partial Public Class home
             ' 200x280 target at (40,40).
             Dim imagey As New Bitmap(importFileName)
 
-            Dim rectDestColor As New Rectangle((Panel1.Width), (Panel1.Width), Me.Width - (Panel1.Width), Me.Height - Panel1.Width)
+            Dim rectDestColor As New Rectangle(Panel1.Width, Panel1.Width, Me.Width - Panel1.Width, Me.Height - Panel1.Width)
 
-            Dim rectSourceColor As New Rectangle(0, 0, CInt(imagey.Width), CInt(imagey.Height))
+            Dim rectSourceColor As New Rectangle(0, 0, imagey.Width, imagey.Height)
             m_BufferGraphics.DrawImage(imagey, rectDestColor, rectSourceColor, GraphicsUnit.Pixel)
-            Dim bg_picBox As New Bitmap(imagey)
             DrawForm(Me.CreateGraphics)
-            bg_picBox.Dispose()
             imagey.Dispose()
         End If
 
@@ -140,11 +138,9 @@ Partial Public Class home
 
         Dim rectDestColor As New Rectangle(Panel1.Width, Panel1.Width, Me.Width - Panel1.Width, Me.Height - Panel1.Width)
 
-        Dim rectSourceColor As New Rectangle(0, 0, CInt(imagey.Width), CInt(imagey.Height))
+        Dim rectSourceColor As New Rectangle(0, 0, imagey.Width, imagey.Height)
         m_BufferGraphics.DrawImage(imagey, rectDestColor, rectSourceColor, GraphicsUnit.Pixel)
-        Dim bg_picBox As New Bitmap(imagey)
         DrawForm(Me.CreateGraphics)
-        bg_picBox.Dispose()
         imagey.Dispose()
 
     End Sub

@@ -586,8 +586,8 @@ Partial Public Class home
                     zoomYFactor = Me.Height / heightOfSelectedArea
                     realXposOfSelectedArea = line1_x1
                     realYposOfSelectedArea = line1_y1
-                    oldHeight = CInt(e.Y - line1_y1)
-                    oldWidth = CInt(e.X - line1_x1)
+                    oldHeight = e.Y - line1_y1
+                    oldWidth = e.X - line1_x1
 
                 Else
                     If Not m_Drawing Then Exit Sub

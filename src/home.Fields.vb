@@ -1,12 +1,10 @@
 Partial Public Class home
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
-    ' path to location where program exists--0
+    ' path to location where program exists
     Dim strAppDir As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetModules()(0).FullyQualifiedName)
 
-    ' path to location where program exists--1
+    ' full path of the program file itself
     Dim strAppDir2 As String = System.IO.Path.GetFullPath(System.Reflection.Assembly.GetExecutingAssembly().GetModules()(0).FullyQualifiedName)
 
     'pen objects to draw with

@@ -196,7 +196,6 @@ Partial Public Class home
         End If
 
         Dim myImage As Bitmap
-        Dim imageAsBitmap As Bitmap
         ' New Bitmap throws if importFileName is Nothing or the file cannot be opened. undo only
         ' calls this method when importFileName is set.
         myImage = New Bitmap(importFileName)
@@ -210,8 +209,6 @@ Partial Public Class home
         ' The background goes into the buffer first so every shape is painted over it.
         m_BufferGraphics.DrawImage(myImage, targetRectangle, original, GraphicsUnit.Pixel)
 
-        imageAsBitmap = New Bitmap(myImage)
-        imageAsBitmap.Dispose()
         myImage.Dispose()
         ' The form is shown once with only the background before any shapes are read.
         DrawForm(Me.CreateGraphics())

@@ -119,8 +119,8 @@ Partial Public Class home
     Private dtr As SqlCeDataReader
 
     ''' <summary>
-    ''' One As clause applies to every name in the list, so all three are String. The same holds for
-    ''' the two Integers below.
+    ''' One As clause applies to every name in a list, so mouseXpos and mouseYpos below are both
+    ''' Integer.
     ''' </summary>
     Private SQL As String
     Private mouseXpos, mouseYpos As Integer
