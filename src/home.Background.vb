@@ -127,7 +127,7 @@ Partial Public Class home
         ' drawing replaced by the background.
         SaveSnapshot()
         m_BufferGraphics.Clear(Me.BackColor)
-        new_bitmap.Clear(Me.BackColor)
+        formGraphics.Clear(Me.BackColor)
 
         ' When the file option is selected, the dialog's path replaces any name found in the
         ' database.

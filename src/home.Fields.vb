@@ -79,7 +79,7 @@ Partial Public Class home
     ''' Draws straight onto the form rather than into the buffer, so its output is not kept when the
     ''' form repaints.
     ''' </summary>
-    Dim new_bitmap As Graphics = Me.CreateGraphics()
+    Dim formGraphics As Graphics = Me.CreateGraphics()
 
     'those use to Copy bitmap from drawing to preview window
     Dim m_BufferBitmap_copy As Bitmap = New Bitmap(m_BufferBitmap)

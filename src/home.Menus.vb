@@ -838,7 +838,7 @@ Partial Public Class home
 
 
         m_BufferGraphics.Clear(Me.BackColor)
-        new_bitmap.Clear(Me.BackColor)
+        formGraphics.Clear(Me.BackColor)
         Dim g As Graphics
         g = Graphics.FromImage(m_BufferBitmap)
         ' The saved pre-zoom picture is laid down whole first, and the zoomed view is then

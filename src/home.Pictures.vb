@@ -14,7 +14,7 @@ Partial Public Class home
         ' starting from index 0, get each shape from the database, draw and update form
 
         m_BufferGraphics.Clear(Me.BackColor)
-        new_bitmap.Clear(Me.BackColor)
+        formGraphics.Clear(Me.BackColor)
 
         If backgroundVisible = 1 Then
             ckForBackground()
@@ -122,7 +122,7 @@ Partial Public Class home
 
 
         m_BufferGraphics.Clear(Me.BackColor)
-        new_bitmap.Clear(Me.BackColor)
+        formGraphics.Clear(Me.BackColor)
 
         Dim rdr As SqlCeDataReader
         Dim sql As String
@@ -189,7 +189,7 @@ Partial Public Class home
         Me.Text = "Working."
         SaveSnapshot()
         m_BufferGraphics.Clear(Me.BackColor)
-        new_bitmap.Clear(Me.BackColor)
+        formGraphics.Clear(Me.BackColor)
         ' When the file option is off, importFileName keeps the value set earlier.
         If file_RadioButton.Checked = True Then
             importFileName = OpenFileDialog1.FileName
@@ -283,7 +283,7 @@ Partial Public Class home
 
 
         m_BufferGraphics.Clear(Me.BackColor)
-        new_bitmap.Clear(Me.BackColor)
+        formGraphics.Clear(Me.BackColor)
 
         Dim rdr As SqlCeDataReader
         Dim sql As String
@@ -738,7 +738,7 @@ Partial Public Class home
         End If
 
         m_BufferGraphics.Clear(Me.BackColor)
-        new_bitmap.Clear(Me.BackColor)
+        formGraphics.Clear(Me.BackColor)
     End Sub
 
 

@@ -463,7 +463,7 @@ Partial Public Class home
         If m_BufferGraphics Is Nothing Then
         Else
             m_BufferGraphics.Clear(BackColor)
-            new_bitmap.Clear(BackColor)
+            formGraphics.Clear(BackColor)
         End If
 
         getLastTool()
